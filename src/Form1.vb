@@ -51,7 +51,7 @@ Friend Class Form1
 	'Code below enables you to activate and send data to any Windows
 	'application. This includes dialogs as well as main form
 	
-	Private Declare Function FindWindow Lib "user32"  Alias "FindWindowA"(ByVal lpClassName As String, ByVal lpWindowName As String) As Integer
+	Private Declare Function FindWindow Lib "user32"  Alias "FindWindowA"(<MarshalAs(UnmanagedType.LPStr)> ByVal lpClassName As String, ByVal lpWindowName As String) As Integer
 	Private Declare Function PostMessage Lib "user32"  Alias "PostMessageA"(ByVal hwnd As Integer, ByVal wMsg As Integer, ByVal wParam As Integer, ByRef lParam As Long) As Integer
 	Private Declare Function GetClassName Lib "user32"  Alias "GetClassNameA"(ByVal hwnd As Integer, ByVal lpClassName As String, ByVal nMaxCount As Integer) As Integer
 	Private Declare Function ShowWindow Lib "user32" (ByVal hwnd As Integer, ByVal nCmdShow As Integer) As Integer
@@ -133,8 +133,9 @@ Friend Class Form1
 		ret = ShowWindow(Retwnd, SW_SHOWNORMAL)
 		
 		
+		ra1 = New String(Chr(0), 255)
 		ret = GetDlgItemText(Retwnd, nIDDlgItem, ra1, Len(ra1))
-		MsgBox(ra1)
+		MsgBox(Microsoft.VisualBasic.Left(ra1, InStr(1, ra1, Chr(0)) - 1))
 		
 	End Sub
 	

@@ -112,6 +112,7 @@ Friend Class Form1
 		nombre = Replace(nombre, ".vob", ".mpg")
 		
 		' A file must be selected in File1 for this path to exist.
+		If File1.SelectedIndex < 0 Then Exit Sub
 		Fuente = File1.Path & "\" & File1.Items(File1.SelectedIndex)
 		desti = File1.Path & "\" & StrConv(nombre, 3)
 		
@@ -169,6 +170,7 @@ Friend Class Form1
 		nombre = Replace(nombre, "_", " ")
 		nombre = Replace(nombre, ".vob", ".mpg")
 		
+		If File1.SelectedIndex < 0 Then Exit Sub
 		Fuente = File1.Path & "\" & File1.Items(File1.SelectedIndex)
 		' Choosing a file renames it at once to the folder-derived caption plus ".mpg", e.g.
 		' "VTS_01_1.VOB" in folder "my_clip" becomes "My Clip.mpg".

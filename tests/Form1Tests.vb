@@ -51,6 +51,8 @@ Public Class Form1Tests
 		File.WriteAllText(Path.Combine(clip, "My Holiday Clip.mpg"), "taken")
 		form.Dir1.Path = root
 		form.Dir1.Path = clip
+		' With no file selected, the button renames nothing.
+		form.Command3.PerformClick()
 		form.File1.SelectedIndex = 1
 		' The click's own rename fails, since its target exists.
 		Assert.Equal({"My Holiday Clip.mpg", "vts_01_1.vob", "vts_01_2.vob"}, Files())

@@ -94,9 +94,9 @@ Friend Class Form1
 			' The source uses the unaltered list entry, since the file on disk still has its
 			' underscores.
 			Fuente = File1.Path & "\" & File1.Items(x)
-			' StrConv mode 3 is proper case: "my_holiday_clip" becomes "my holiday clip", then "My
+			' In proper case, "my_holiday_clip" becomes "my holiday clip", then "My
 			' Holiday Clip".
-			desti = File1.Path & "\" & StrConv(nombre, 3)
+			desti = File1.Path & "\" & StrConv(nombre, VbStrConv.ProperCase)
 			
 			MoveFile((Fuente), (desti))
 		Next 
@@ -114,7 +114,7 @@ Friend Class Form1
 		' A file must be selected in File1 for this path to exist.
 		If File1.SelectedIndex < 0 Then Exit Sub
 		Fuente = File1.Path & "\" & File1.Items(File1.SelectedIndex)
-		desti = File1.Path & "\" & StrConv(nombre, 3)
+		desti = File1.Path & "\" & StrConv(nombre, VbStrConv.ProperCase)
 		
 		MoveFile((Fuente), (desti))
 	End Sub
@@ -155,7 +155,7 @@ Friend Class Form1
 		' from the first Chr(0) on is padding and is cut off.
 		sFile = Microsoft.VisualBasic.Left(sFile, InStr(1, sFile, Chr(0)) - 1)
 		sFile = Replace(sFile, "_", " ")
-		Command3.Text = StrConv(sFile, 3)
+		Command3.Text = StrConv(sFile, VbStrConv.ProperCase)
 	End Sub
 	
 	Private Sub Drive1_SelectedIndexChanged(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles Drive1.SelectedIndexChanged
@@ -174,7 +174,7 @@ Friend Class Form1
 		Fuente = File1.Path & "\" & File1.Items(File1.SelectedIndex)
 		' Choosing a file renames it at once to the folder-derived caption plus ".mpg", e.g.
 		' "VTS_01_1.VOB" in folder "my_clip" becomes "My Clip.mpg".
-		desti = File1.Path & "\" & StrConv(nombre, 3) & ".mpg"
+		desti = File1.Path & "\" & StrConv(nombre, VbStrConv.ProperCase) & ".mpg"
 		
 		MoveFile((Fuente), (desti))
 	End Sub

@@ -98,7 +98,7 @@ Friend Class Form1
 			' Holiday Clip".
 			desti = File1.Path & "\" & StrConv(nombre, VbStrConv.ProperCase)
 			
-			MoveFile((Fuente), (desti))
+			MoveFile(Fuente, desti)
 		Next 
 	End Sub
 	
@@ -116,7 +116,7 @@ Friend Class Form1
 		Fuente = File1.Path & "\" & File1.Items(File1.SelectedIndex)
 		desti = File1.Path & "\" & StrConv(nombre, VbStrConv.ProperCase)
 		
-		MoveFile((Fuente), (desti))
+		MoveFile(Fuente, desti)
 	End Sub
 	
 	
@@ -176,7 +176,7 @@ Friend Class Form1
 		' "VTS_01_1.VOB" in folder "my_clip" becomes "My Clip.mpg".
 		desti = File1.Path & "\" & StrConv(nombre, VbStrConv.ProperCase) & ".mpg"
 		
-		MoveFile((Fuente), (desti))
+		MoveFile(Fuente, desti)
 	End Sub
 	
 	
